@@ -184,6 +184,10 @@ Public Class frmLis_ManParametros
 
         txtEmp.Text = mEmp
         txtRuta.Text = mNomImp
+        txtAsunto.Text = mAsunto
+        txtMensaje.Text = mMensaje
+        txtCveLoc.Text = mCveLoc
+        txtPsw.Text = mPsw
 
         Select Case mExhRep
             Case "0"
