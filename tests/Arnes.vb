@@ -88,8 +88,8 @@ Module Arnes
         Return If(fi Is Nothing, Nothing, fi.GetValue(objeto))
     End Function
     '
-    Sub Llamar(ByVal objeto As Object, ByVal strMetodo As String)
-        objeto.GetType.GetMethod(strMetodo, BINDING).Invoke(objeto, Nothing)
+    Sub Llamar(ByVal objeto As Object, ByVal strMetodo As String, ByVal ParamArray objArgs() As Object)
+        objeto.GetType.GetMethod(strMetodo, BINDING).Invoke(objeto, objArgs)
     End Sub
     '
     'Un clic sobre un control que no tiene PerformClick (imagen, grid)

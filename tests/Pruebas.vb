@@ -8,7 +8,7 @@ Module Pruebas
     <STAThread>
     Sub Main()
         frmMenu = AbrirMenu()
-        Probar("Promedio de espera del día en la ventana principal", AddressOf Promedio_DelDia)
+        Probar("Minutos de espera y promedio del día; Timer2 los refresca", AddressOf Espera_YPromedio)
         Probar("Registrar: nombre, personas y teléfono llegan al grid de hoy", AddressOf Registrar_Cliente)
         Probar("Salir en cada diálogo deja la lista igual", AddressOf Salir_SinCambios)
         Probar("Enter vacío avisa y deja el diálogo abierto", AddressOf Enter_Vacio)
@@ -110,14 +110,19 @@ Module Pruebas
         Afirmar(Application.OpenForms.Cast(Of Form).All(Function(f) f.IsDisposed), "la ventana sigue abierta")
     End Sub
     '
-    Sub Promedio_DelDia()
+    Sub Espera_YPromedio()
         Dim strHoy As String = Format(Now, "yyyyMMdd")
+        Sql("INSERT INTO LisCdx VALUES (0,'TARDE','" & Format(Now.AddMinutes(-2), "yyyyMMdd HH:mm:ss") & "',NULL,'0',2,0,'1')")
+        Llamar(frmMenu, "Exhibir_Grid")
+        Igual("2", Renglon("TARDE").Cells("Esp").Value, "minutos de espera")
+        Igual("1", frmMenu.lblReg.Text, "clientes en espera")
         For Each intMin As Integer In {10, 20, 46}
             Sql("INSERT INTO LisCdx VALUES (0,'SENTADO','" & strHoy & " 00:01','" & strHoy & " 00:01','1',2," & intMin & ",'1')")
         Next
-        Llamar(frmMenu, "Calcular_Totales")
+        Llamar(frmMenu, "Timer2_Tick", Nothing, EventArgs.Empty)
         Igual("25.3", frmMenu.lblPrm.Text, "promedio")
-        Igual("0", frmMenu.lblReg.Text, "clientes en espera")
+        Sql("DELETE FROM LisCdx WHERE LisCdx_Nom = 'TARDE'")
+        Llamar(frmMenu, "Exhibir_Grid")
     End Sub
     '
     Sub Registrar_Cliente()
