@@ -107,7 +107,7 @@ Module Arnes
     '
     'Sentencias directas al catálogo, para preparar y revisar datos
     Function Sql(ByVal strSql As String) As Object
-        Using cnn As New SqlConnection("Data Source=127.0.0.1;User ID=sa;Password=;Initial Catalog=BDLis;POOLING=FALSE")
+        Using cnn As New SqlConnection(modstrcnnBDLis)
             cnn.Open()
             Return New SqlCommand(strSql, cnn).ExecuteScalar
         End Using
