@@ -3,8 +3,8 @@
 -- ---------------------------------------------------------------
 CREATE TABLE LisPrm (
     LisPrm_Cve char(4) NOT NULL PRIMARY KEY,
-    LisPrm_Emp char(60) NULL,
-    LisPrm_Vec char(50) NULL,
+    LisPrm_Emp char(80) NULL,
+    LisPrm_Vec char(250) NULL,
     LisPrm_NomImp char(100) NULL,
     LisPrm_Fol int NOT NULL DEFAULT 0,
     LisPrm_Asu char(100) NULL,
@@ -16,7 +16,7 @@ INSERT INTO LisPrm (LisPrm_Cve, LisPrm_Fol) VALUES ('0001', 0);
 CREATE TABLE LisCdx (
     LisCdx_Con int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     LisCdx_Cve int NULL,
-    LisCdx_Nom char(40) NULL,
+    LisCdx_Nom char(52) NULL,
     LisCdx_FecR datetime NULL,
     LisCdx_FecA datetime NULL,
     LisCdx_Sta char(1) NULL,
