@@ -197,6 +197,7 @@ Public Class frmLis_AsignarNomPerTel
         Cursor.Current = Cursors.WaitCursor
         Dim objPromo As New frmLis_Mensaje()
         objPromo.ShowDialog()
+        objPromo.Dispose()
         ' The cursor is reset only after the message is closed, because ShowDialog blocks until
         ' then.
         Cursor.Current = Cursors.Default

@@ -174,6 +174,7 @@ Public Class frmLis_AsignarNombre
         Dim mensaje As New frmLis_Mensaje
         ' Modal, so the wait cursor is set back only after the message is closed.
         mensaje.ShowDialog()
+        mensaje.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
     ''' <summary>

@@ -61,13 +61,13 @@ Public Class frmLis_ConLisEsp
     End Sub
     Private Sub Exhibe_grid()
 
-        ' The day is formatted as yyyyMMdd, so the filter covers 00:00 to 23:59 of that date in
+        ' The day is formatted as yyyyMMdd, so the filter covers 00:00 to 23:59:59 of that date in
         ' the text the query compares with aFecR.
         strFecg = Format(CDate(dtpFec.Value.ToString), "yyyyMMdd").ToString
 
         strFilFec = "aFecR" + " " + "BETWEEN" + " " + _
                     PreparaStr(strFecg + " " + "00:00") + " " + "AND" + " " + _
-                    PreparaStr(strFecg + " " + "23:59")
+                    PreparaStr(strFecg + " " + "23:59:59")
 
         Try
             cnnBDPdv.ConnectionString = modstrcnnBDPdv
@@ -204,14 +204,17 @@ Public Class frmLis_ConLisEsp
         'Calculamos todos los datos requeridos en el grid
         '----------------------------------------------
         cnnBDSum.ConnectionString = modstrcnnBDLis
-        ' This Open is outside any Try, so a connection failure propagates to the caller.
-        cnnBDSum.Open()
+        ' Without the server the queries below fail and give 0; Exhibe_grid has shown the error.
+        Try
+            cnnBDSum.Open()
+        Catch ex As Exception
+        End Try
 
         strFecg = Format(CDate(dtpFec.Value.ToString), "yyyyMMdd").ToString
 
         strFilFec = "aFecR" + " " + "BETWEEN" + " " + _
                     PreparaStr(strFecg + " " + "00:00") + " " + "AND" + " " + _
-                    PreparaStr(strFecg + " " + "23:59")
+                    PreparaStr(strFecg + " " + "23:59:59")
 
         strSum = "SELECT COUNT(aCve) FROM vwCdx " + _
         " WHERE " + _

@@ -91,6 +91,7 @@ Public Class frmLis_ImpReportes
                         CrystalReportViewer1.ReportSource = cyrReporte1
                         CrystalReportViewer1.Zoom(1)
                     Else
+                        cyrReporte1.PrintOptions.PrinterName = mNomImp
                         ' The arguments mean one copy, not collated, and 0 to 0 for all pages.
                         cyrReporte1.PrintToPrinter(1, False, 0, 0)
                         Me.Close()

@@ -36,6 +36,7 @@ Public Class frmLis_ManParametros
     Private bolExiste As Boolean
     Private bolExisteTab As Boolean
     Private bolCamSeg As Boolean
+    Private bolError As Boolean
     Private strPf As String
     Private strMsg As String
     Private strVecSeg As String
@@ -376,6 +377,7 @@ Public Class frmLis_ManParametros
         Cursor.Current = Cursors.WaitCursor
         Dim miConLis As New frmLis_ConLisEsp
         miConLis.ShowDialog()
+        miConLis.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -388,8 +390,10 @@ Public Class frmLis_ManParametros
         Try
             cmdDatos = New SqlCommand(strDatos, cnnBDLis)
             cmdDatos.ExecuteNonQuery()
+            bolError = False
 
         Catch ex As Exception
+            bolError = True
             MessageBox.Show("Error al actualizar datos:" & Err.Number & " " & Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
 
@@ -468,6 +472,7 @@ Public Class frmLis_ManParametros
             cnnBDLis.Dispose()
 
             Cursor.Current = Cursors.Default
+            If bolError Then Exit Sub
 
             Beep()
 
@@ -561,6 +566,7 @@ Public Class frmLis_ManParametros
             cnnBDLis.Dispose()
 
             Cursor.Current = Cursors.Default
+            If bolError Then Exit Sub
 
             Beep()
 

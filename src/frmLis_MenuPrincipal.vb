@@ -346,6 +346,7 @@ Public Class frmLis_MenuPrincipal
         'Registrar cliente
         strFol = "EXEC dbo.sp_Folio"
         Genera_Folio()
+        If intFolio = 0 Then Exit Sub
         intFol = intFolio
         ' The yyyyMMdd HH:mm:ss form is read by SQL Server the same way whatever the session
         ' language.
@@ -375,6 +376,7 @@ Public Class frmLis_MenuPrincipal
             intFolio = CInt(cmdFol.ExecuteScalar)
             '
         Catch ex As Exception
+            intFolio = 0
             MessageBox.Show(ex.Message.ToString)
         Finally
             cmdFol.Dispose()
@@ -446,7 +448,7 @@ Public Class frmLis_MenuPrincipal
             'Solo los registrados en el día actual
             datFec = Now.Date.AddDays(-1)
             strFecg = Format(CDate(datFec), "yyyyMMdd").ToString
-            strFilFec = "aFecR > " & PreparaStr(strFecg & " 23:59")
+            strFilFec = "aFecR > " & PreparaStr(strFecg & " 23:59:59")
             ' Status "0" means still waiting. Asignar_Mesa sets "1", which drops the row from this
             ' grid.
             strCli = "SELECT * FROM vwCdx WHERE aSta = " & PreparaStr("0") & " AND " & strFilFec
@@ -905,11 +907,14 @@ Public Class frmLis_MenuPrincipal
     '
     Private Sub Calcular_Totales()
         cnnBDSum.ConnectionString = modstrcnnBDLis
-        cnnBDSum.Open()
+        ' Without the server the queries below fail, so the average is blank until the next refresh.
+        Try
+            cnnBDSum.Open()
+        Catch ex As Exception
+        End Try
         dtpFec.Value = Today.Date
         strFecg = Format(CDate(dtpFec.Value.ToString), "yyyyMMdd").ToString
-        ' BETWEEN stops at 23:59:00, so rows in the day's last minute are left out of the totals.
-        strFilFec = "aFecR BETWEEN " & PreparaStr(strFecg & " 00:00") & " AND " & PreparaStr(strFecg & " 23:59")
+        strFilFec = "aFecR BETWEEN " & PreparaStr(strFecg & " 00:00") & " AND " & PreparaStr(strFecg & " 23:59:59")
         'Cantidad de folios
         strSum = "SELECT COUNT(aCve) FROM vwCdx " & " WHERE aSta = " & PreparaStr("1") & " AND " & strFilFec
         cmdSum = New SqlCommand(strSum, cnnBDSum)
@@ -1069,7 +1074,7 @@ Public Class frmLis_MenuPrincipal
         If intFol > 0 Then
             mNvoCli = False
             Asignar_Telefono()
-            If mTel <> 0 Then
+            If mTel <> "0" Then
                 Actualizar_Tel()
                 intFol = 0
             End If
@@ -1102,6 +1107,7 @@ Public Class frmLis_MenuPrincipal
         Cursor.Current = Cursors.WaitCursor
         Dim imConsulta As New frmLis_ConLisEsp
         imConsulta.ShowDialog()
+        imConsulta.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
     '

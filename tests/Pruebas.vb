@@ -4,6 +4,8 @@
 '---------------------------------------------------------------
 Module Pruebas
     Dim frmMenu As frmLis_MenuPrincipal
+    'Un servidor que no contesta: nada escucha en el puerto 1
+    Const SIN_SERVIDOR As String = "Data Source=127.0.0.1,1;User ID=sa;Password=;Initial Catalog=BDLis;POOLING=FALSE"
     '
     <STAThread>
     Sub Main()
@@ -119,6 +121,13 @@ Module Pruebas
         For Each intMin As Integer In {10, 20, 46}
             Sql("INSERT INTO LisCdx VALUES (0,'SENTADO','" & strHoy & " 00:01','" & strHoy & " 00:01','1',2," & intMin & ",'1')")
         Next
+        'Sin servidor el refresco no termina el programa; al volver, el promedio se repone
+        modstrcnnBDLis = SIN_SERVIDOR
+        Try
+            Llamar(frmMenu, "Timer2_Tick", Nothing, EventArgs.Empty)
+        Finally
+            modstrcnnBDLis = modstrcnnBDPdv
+        End Try
         Llamar(frmMenu, "Timer2_Tick", Nothing, EventArgs.Empty)
         Igual("25.3", frmMenu.lblPrm.Text, "promedio")
         Sql("DELETE FROM LisCdx WHERE LisCdx_Nom = 'TARDE'")
@@ -222,6 +231,14 @@ Module Pruebas
         Dim ren As DataGridViewRow = Renglon("ANA LOPEZ Z")
         Igual(6, ren.Cells("Per").Value, "personas")
         Igual("6861234569", ren.Cells("Tel").Value.Trim, "teléfono")
+        'Un teléfono escrito con el teclado, con guión
+        Seleccionar("ANA LOPEZ Z")
+        Responder("frmLis_AsignarTelefono", Sub(f)
+                                                f.Controls.Find("txtTel", True)(0).Text = "686-1234569"
+                                                Boton(f, "btnEnter")
+                                            End Sub)
+        frmMenu.ModificarTelToolStripButton.PerformClick()
+        Igual("686-1234569", Renglon("ANA LOPEZ Z").Cells("Tel").Value.Trim, "teléfono con guión")
         Dim lstAvisos As New List(Of String)
         ResponderAviso(lstAvisos)
         frmMenu.ModificarPerToolStripButton.PerformClick()
@@ -268,12 +285,14 @@ Module Pruebas
     Sub Lista_DelDia()
         Dim strAyer As String = Format(Today.AddDays(-1), "yyyyMMdd")
         Dim intI As Integer = 0
+        Dim strCnn As String = modstrcnnBDLis
         For Each intMin As Integer In {46, 10, 20}
             intI += 1
             Sql("INSERT INTO LisCdx VALUES (" & intI & ",'AYER " & intI & "','" & strAyer & " 1" & intI & ":05','" & strAyer & " 1" & intI & ":05','1',2," & intMin & ",'1')")
         Next
         Sql("INSERT INTO LisCdx VALUES (9,'ESPERA AYER','" & strAyer & " 13:00','" & strAyer & " 13:00','0',2,0,'1')")
         Dim lstCeldas As New List(Of String)
+        Dim lstMsg As New List(Of String)
         'Se abre desde los parámetros; cambia de fecha e imprime (bandera 4 en 0: grid)
         ResponderClave(mPsw)
         Responder("frmLis_ManParametros", Sub(f)
@@ -288,12 +307,33 @@ Module Pruebas
                                           frm.ImprimirToolStripButton.PerformClick()
                                           frm.dtpFec.Value = Today.AddDays(-2)
                                           lstCeldas.Add(frm.lblFol.Text & " " & frm.lblMin.Text & " " & frm.lblMax.Text & " " & frm.lblPrm.Text)
+                                          'Sin servidor, cambiar la fecha muestra el error y la forma sigue
+                                          ResponderMensaje(lstMsg, DialogResult.OK)
+                                          modstrcnnBDPdv = SIN_SERVIDOR
+                                          modstrcnnBDLis = SIN_SERVIDOR
+                                          Try
+                                              frm.dtpFec.Value = Today
+                                          Finally
+                                              modstrcnnBDPdv = strCnn
+                                              modstrcnnBDLis = strCnn
+                                          End Try
+                                          lstCeldas.Add(frm.lblFol.Text & " " & frm.lblMin.Text & " " & frm.lblMax.Text & " " & frm.lblPrm.Text)
                                           f.Close()
                                       End Sub)
         Clic(frmMenu.PicLogo)
-        Igual("1 11:05 46 AYER 1|3 10 46 25.3|0 0 0 ", String.Join("|", lstCeldas), "grid y totales")
+        Igual("1 11:05 46 AYER 1|3 10 46 25.3|0 0 0 |0 0 0 ", String.Join("|", lstCeldas), "grid y totales")
+        Igual(1, lstMsg.Count, "errores sin servidor")
         Dim strLista As String = Leer("Impresoras/TICKETS.txt")
         Afirmar(strLista.Contains("Lista de Espera del día") AndAlso strLista.Contains("AYER 3") AndAlso Not strLista.Contains("ESPERA AYER"), "lista impresa: " & strLista)
+        'Bandera 4: la forma en blanco sale por la misma impresora
+        Configurar(Sub(f) f.chkTipImp.Checked = True)
+        Responder("frmLis_ConLisEsp", Sub(f)
+                                          CType(f, frmLis_ConLisEsp).ImprimirToolStripButton.PerformClick()
+                                          f.Close()
+                                      End Sub)
+        frmMenu.ListaDeEsperaToolStripButton.PerformClick()
+        Configurar(Sub(f) f.chkTipImp.Checked = False)
+        Igual(2, Split(Leer("Impresoras/TICKETS.txt"), "Lista de Espera del día").Length - 1, "listas impresas")
     End Sub
     '
     Sub Enviar_WhatsApp()
