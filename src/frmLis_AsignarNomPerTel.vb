@@ -5,9 +5,9 @@ Public Class frmLis_AsignarNomPerTel
         ' strCve must start from the loaded name so the on-screen keys append to it. With no name
         ' loaded, the first key press replaces the designer's sample text.
         strCve = txtNom.Text
-        Dim balistos As New claseResizeForm
+        Dim claResize As New claseResizeForm
         ' Resizing comes before centering, so the form is centered at its final size.
-        Call balistos.ResizeForm(Me, mWidht, mHeight)
+        Call claResize.ResizeForm(Me, mWidht, mHeight)
         Me.CenterToScreen()
 
         Dim LogoSierra As New claseLogoSierra
@@ -195,9 +195,9 @@ Public Class frmLis_AsignarNomPerTel
 
     Private Sub Mensaje_Error()
         Cursor.Current = Cursors.WaitCursor
-        Dim objPromo As New frmLis_Mensaje()
-        objPromo.ShowDialog()
-        objPromo.Dispose()
+        Dim imMsg As New frmLis_Mensaje()
+        imMsg.ShowDialog()
+        imMsg.Dispose()
         ' The cursor is reset only after the message is closed, because ShowDialog blocks until
         ' then.
         Cursor.Current = Cursors.Default

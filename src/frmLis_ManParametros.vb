@@ -75,8 +75,8 @@ Public Class frmLis_ManParametros
         Exhibe_parametros()
 
 
-        Dim mForm4 As New claseResizeForm
-        mForm4.ResizeForm(Me, mWidht, mHeight)
+        Dim claResize As New claseResizeForm
+        claResize.ResizeForm(Me, mWidht, mHeight)
 
         CenterToScreen()
 

@@ -10,8 +10,8 @@ Public Class frmLis_Mensaje
         intK = 0
         Timer1.Enabled = True
 
-        Dim x As New claseResizeForm
-        x.ResizeForm(Me, mWidht, mHeight)
+        Dim claResize As New claseResizeForm
+        claResize.ResizeForm(Me, mWidht, mHeight)
         ' Centre again after resizing, because the new size moves the form off centre.
         Me.CenterToScreen()
         Dim logoSierra As New claseLogoSierra
@@ -23,7 +23,7 @@ Public Class frmLis_Mensaje
         End Try
     End Sub
 
-    Private Sub btnNO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEnter.Click
+    Private Sub BtnEnter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEnter.Click
 
         Me.Close()
 
