@@ -27,7 +27,7 @@ Partial Class frmLis_AsignarNomPerTel
         Me.btnX = New System.Windows.Forms.Button
         Me.btnZ = New System.Windows.Forms.Button
         Me.btnEnter = New System.Windows.Forms.Button
-        Me.bn = New System.Windows.Forms.Button
+        Me.btnC = New System.Windows.Forms.Button
         Me.btnN = New System.Windows.Forms.Button
         Me.btnB = New System.Windows.Forms.Button
         Me.btnV = New System.Windows.Forms.Button
@@ -134,20 +134,20 @@ Partial Class frmLis_AsignarNomPerTel
         Me.btnEnter.Text = "ACEPTAR"
         Me.btnEnter.UseVisualStyleBackColor = False
         '
-        'bn
+        'btnC
         '
-        Me.bn.BackColor = System.Drawing.SystemColors.Control
-        Me.bn.BackgroundImage = CType(resources.GetObject("bn.BackgroundImage"), System.Drawing.Image)
-        Me.bn.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.bn.FlatAppearance.BorderSize = 0
-        Me.bn.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.bn.Font = New System.Drawing.Font("Arial Black", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.bn.Location = New System.Drawing.Point(212, 422)
-        Me.bn.Name = "bn"
-        Me.bn.Size = New System.Drawing.Size(60, 50)
-        Me.bn.TabIndex = 33
-        Me.bn.Text = "C"
-        Me.bn.UseVisualStyleBackColor = False
+        Me.btnC.BackColor = System.Drawing.SystemColors.Control
+        Me.btnC.BackgroundImage = CType(resources.GetObject("btnC.BackgroundImage"), System.Drawing.Image)
+        Me.btnC.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnC.FlatAppearance.BorderSize = 0
+        Me.btnC.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnC.Font = New System.Drawing.Font("Arial Black", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnC.Location = New System.Drawing.Point(212, 422)
+        Me.btnC.Name = "btnC"
+        Me.btnC.Size = New System.Drawing.Size(60, 50)
+        Me.btnC.TabIndex = 33
+        Me.btnC.Text = "C"
+        Me.btnC.UseVisualStyleBackColor = False
         '
         'btnN
         '
@@ -585,7 +585,7 @@ Partial Class frmLis_AsignarNomPerTel
         Me.Panel1.Controls.Add(Me.btnI)
         Me.Panel1.Controls.Add(Me.btnEnter)
         Me.Panel1.Controls.Add(Me.btnO)
-        Me.Panel1.Controls.Add(Me.bn)
+        Me.Panel1.Controls.Add(Me.btnC)
         Me.Panel1.Controls.Add(Me.btnR)
         Me.Panel1.Controls.Add(Me.btnN)
         Me.Panel1.Controls.Add(Me.btnT)
@@ -842,7 +842,7 @@ Partial Class frmLis_AsignarNomPerTel
     Friend WithEvents btnL As System.Windows.Forms.Button
     Friend WithEvents btnK As System.Windows.Forms.Button
     Friend WithEvents btnJ As System.Windows.Forms.Button
-    Friend WithEvents bn As System.Windows.Forms.Button
+    Friend WithEvents btnC As System.Windows.Forms.Button
     Friend WithEvents btnX As System.Windows.Forms.Button
     Friend WithEvents btnZ As System.Windows.Forms.Button
     Friend WithEvents btnN As System.Windows.Forms.Button

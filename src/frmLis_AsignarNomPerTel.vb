@@ -125,7 +125,7 @@ Public Class frmLis_AsignarNomPerTel
         txtNom.Text = strCve
     End Sub
 
-    Private Sub bn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bn.Click
+    Private Sub btnC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnC.Click
         strCve = strCve & "C"
         txtNom.Text = strCve
     End Sub

@@ -109,7 +109,7 @@ Public Class frmLis_AsignarNombre
         strCve = strCve & "X"
         txtCve.Text = strCve
     End Sub
-    Private Sub bn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bn.Click
+    Private Sub btnC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnC.Click
         strCve = strCve & "C"
         txtCve.Text = strCve
     End Sub
