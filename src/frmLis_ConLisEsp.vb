@@ -63,7 +63,7 @@ Public Class frmLis_ConLisEsp
 
         ' The day is formatted as yyyyMMdd, so the filter covers 00:00 to 23:59:59 of that date in
         ' the text the query compares with aFecR.
-        strFecg = Format(CDate(dtpFec.Value.ToString), "yyyyMMdd").ToString
+        strFecg = Format(dtpFec.Value, "yyyyMMdd")
 
         strFilFec = "aFecR" + " " + "BETWEEN" + " " + _
                     PreparaStr(strFecg + " " + "00:00") + " " + "AND" + " " + _
@@ -95,7 +95,7 @@ Public Class frmLis_ConLisEsp
             End If
 
         Catch exc As Exception
-            MessageBox.Show(exc.Message.ToString(), _
+            MessageBox.Show(exc.Message, _
                                "Error", _
                                MessageBoxButtons.OK, _
                                MessageBoxIcon.Error)
@@ -150,7 +150,7 @@ Public Class frmLis_ConLisEsp
                 datFec1 = Today
             End Try
 
-            strHorR = Format(Me.datFec1, "HH:mm").ToString
+            strHorR = Format(Me.datFec1, "HH:mm")
 
             Try
                 davPdv(grdPdv.CurrentRowIndex)("aHorR") = strHorR
@@ -172,7 +172,7 @@ Public Class frmLis_ConLisEsp
         Dim i As Integer
 
         mFec = "Lista de Espera del día  " & _
-        WeekdayName(Weekday(Me.dtpFec.Value.Date), False, FirstDayOfWeek.System).ToString & _
+        WeekdayName(Weekday(Me.dtpFec.Value.Date), False, FirstDayOfWeek.System) & _
         "  " & dtpFec.Value.ToShortDateString
 
         For i = 0 To davPdv.Count - 1
@@ -210,7 +210,7 @@ Public Class frmLis_ConLisEsp
         Catch ex As Exception
         End Try
 
-        strFecg = Format(CDate(dtpFec.Value.ToString), "yyyyMMdd").ToString
+        strFecg = Format(dtpFec.Value, "yyyyMMdd")
 
         strFilFec = "aFecR" + " " + "BETWEEN" + " " + _
                     PreparaStr(strFecg + " " + "00:00") + " " + "AND" + " " + _

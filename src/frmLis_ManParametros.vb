@@ -128,7 +128,7 @@ Public Class frmLis_ManParametros
                     Catch ex As Exception
                         ' The default is 250 "0" characters, so every flag read by Mid at
                         ' positions 1 to 4 is "0" (unchecked).
-                        mVecLis = StrDup(250, CChar("0"))
+                        mVecLis = StrDup(250, "0")
                     End Try
                     mExhRep = Mid(mVecLis, 1, 1)
 
@@ -167,7 +167,7 @@ Public Class frmLis_ManParametros
             Exit Sub
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cmdPdv.Dispose()
             dapPdv.Dispose()
@@ -319,7 +319,7 @@ Public Class frmLis_ManParametros
             Exit Sub
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             dapPdv.Dispose()
         End Try
@@ -420,7 +420,7 @@ Public Class frmLis_ManParametros
         cnnBDLis.Open()
 
         datFec = Now.Date.AddDays(-1)
-        strFecg = Format(datFec, "yyyyMMdd").ToString
+        strFecg = Format(datFec, "yyyyMMdd")
 
 
         ' The figure shown and logged is counted from vwCdx, while the delete acts on table
@@ -514,7 +514,7 @@ Public Class frmLis_ManParametros
         cnnBDLis.ConnectionString = modstrcnnBDLis
         cnnBDLis.Open()
 
-        strFecg = Format(CDate(Now.Date.ToString), "yyyyMMdd").ToString
+        strFecg = Format(Now.Date, "yyyyMMdd")
 
         ' PreparaStr quotes the year, so SQL Server compares YEAR() with a string. This keeps only
         ' rows from before the current calendar year.

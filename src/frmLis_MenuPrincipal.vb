@@ -350,11 +350,11 @@ Public Class frmLis_MenuPrincipal
         intFol = intFolio
         ' The yyyyMMdd HH:mm:ss form is read by SQL Server the same way whatever the session
         ' language.
-        strFechaG = Format(Now, "yyyyMMdd HH:mm:ss").ToString
+        strFechaG = Format(Now, "yyyyMMdd HH:mm:ss")
         ' The values are positional and must follow the column order of LisCdx, with the phone
         ' last as the upgrade appends it. Registration time fills both date columns, status starts
         ' at "0" and minutes at 0.
-        strCli = "INSERT INTO LisCdx VALUES (" & PreparaStr(CStr(intFolio)) & "," & PreparaStr(mNomCli) & "," & PreparaStr(strFechaG) & "," & PreparaStr(strFechaG) & "," & PreparaStr("0") & "," & PreparaStr(CStr(mPer)) & "," & PreparaStr(CStr(0)) & "," & PreparaStr(mTel) & ")"
+        strCli = "INSERT INTO LisCdx VALUES (" & PreparaStr(CStr(intFolio)) & "," & PreparaStr(mNomCli) & "," & PreparaStr(strFechaG) & "," & PreparaStr(strFechaG) & "," & PreparaStr("0") & "," & PreparaStr(CStr(mPer)) & "," & PreparaStr("0") & "," & PreparaStr(mTel) & ")"
         dapCli.InsertCommand = New SqlCommand(strCli, cnnBDCli)
         strDatos = strCli
         Actualiza_datos()
@@ -377,7 +377,7 @@ Public Class frmLis_MenuPrincipal
             '
         Catch ex As Exception
             intFolio = 0
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cmdFol.Dispose()
             cnnBDFol.Close()
@@ -432,7 +432,7 @@ Public Class frmLis_MenuPrincipal
             cmdDatos = New SqlCommand(strDatos, cnnBDLis)
             cmdDatos.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             cmdDatos.Dispose()
             cnnBDLis.Close()
@@ -447,7 +447,7 @@ Public Class frmLis_MenuPrincipal
             '
             'Solo los registrados en el día actual
             datFec = Now.Date.AddDays(-1)
-            strFecg = Format(CDate(datFec), "yyyyMMdd").ToString
+            strFecg = Format(datFec, "yyyyMMdd")
             strFilFec = "aFecR > " & PreparaStr(strFecg & " 23:59:59")
             ' Status "0" means still waiting. Asignar_Mesa sets "1", which drops the row from this
             ' grid.
@@ -462,7 +462,7 @@ Public Class frmLis_MenuPrincipal
                 grdCli.DataSource = davCli
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             dapCli.Dispose()
             dasCli.Dispose()
@@ -508,7 +508,7 @@ Public Class frmLis_MenuPrincipal
             ' DateDiff counts minute boundaries crossed. For example, 20:05:59 to 20:06:00 gives
             ' 1, and a party registered at 20:05 gives 42 at 20:47.
             strMin = DateDiff(DateInterval.Minute, datFec1, Now).ToString
-            strHor = Format(datFec1, "HH:mm").ToString
+            strHor = Format(datFec1, "HH:mm")
             Try
                 ' Hor and Esp are bound to the view's placeholder columns aHorR and aMinE, which
                 ' hold "-", and are overwritten here on every refresh.
@@ -621,7 +621,7 @@ Public Class frmLis_MenuPrincipal
             End If
             '
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cmdLis.Dispose()
             dapLis.Dispose()
@@ -641,7 +641,7 @@ Public Class frmLis_MenuPrincipal
         strDatos = strLis
         Actualiza_datos2()
         'Cancela el folio
-        strLis = "UPDATE LisPrm SET LisPrm_Fol = " & PreparaStr(CStr(0))
+        strLis = "UPDATE LisPrm SET LisPrm_Fol = " & PreparaStr("0")
         dapLis.UpdateCommand = New SqlCommand(strLis, cnnBDLis)
         strDatos = strLis
         Actualiza_datos2()
@@ -657,7 +657,7 @@ Public Class frmLis_MenuPrincipal
             strDatos = strLis
             Actualiza_datos2()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             dapLis.Dispose()
         End Try
@@ -913,7 +913,7 @@ Public Class frmLis_MenuPrincipal
         Catch ex As Exception
         End Try
         dtpFec.Value = Today.Date
-        strFecg = Format(CDate(dtpFec.Value.ToString), "yyyyMMdd").ToString
+        strFecg = Format(dtpFec.Value, "yyyyMMdd")
         strFilFec = "aFecR BETWEEN " & PreparaStr(strFecg & " 00:00") & " AND " & PreparaStr(strFecg & " 23:59:59")
         'Cantidad de folios
         strSum = "SELECT COUNT(aCve) FROM vwCdx " & " WHERE aSta = " & PreparaStr("1") & " AND " & strFilFec
@@ -941,7 +941,7 @@ Public Class frmLis_MenuPrincipal
         End Try
         ' For example, 10 + 20 + 46 minutes over 3 folios gives 25.333, which shows as "25.3". An
         ' average of 0 leaves the label empty, because "#" prints no zero.
-        lblPrm.Text = Format(CDec(decPromedio), "###.#")
+        lblPrm.Text = Format(decPromedio, "###.#")
         cnnBDSum.Close()
         cnnBDSum.Dispose()
     End Sub
