@@ -87,7 +87,6 @@ Public Class frmLis_ConLisEsp
             datPdv = dasPdv.Tables("tabPdv")
 
             If dasPdv Is Nothing = False Then
-                davPdv = New DataView
                 ' The grid is bound to the table's DefaultView, so the aHorR values written in
                 ' Cargar_Grid go into the same table that is shown and printed.
                 davPdv = dasPdv.Tables("tabPdv").DefaultView

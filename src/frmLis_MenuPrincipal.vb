@@ -93,7 +93,6 @@ Public Class frmLis_MenuPrincipal
     Dim strFechaPruebaSS As String
     Dim strFechaPrueba As String
     Dim strCnnBDAut As String
-    Dim strPath1 As String
     Dim strTel As String
     Dim intSistema As Integer = 47
     Dim intDiasPrueba As Integer
@@ -457,7 +456,6 @@ Public Class frmLis_MenuPrincipal
             dapCli.Fill(dasCli, "tabCli")
             datCli = dasCli.Tables("tabCli")
             If dasCli IsNot Nothing Then
-                davCli = New DataView
                 davCli = dasCli.Tables("tabCli").DefaultView
                 grdCli.DataSource = davCli
             End If
@@ -804,8 +802,7 @@ Public Class frmLis_MenuPrincipal
                 mns = "Mensaje de prueba."
         End Select
         numRtn = "+5210000000000"
-        strPath1 = ""
-        Patharch = strPath1
+        Patharch = ""
         '
         Try
             rres = dllMensajeria.Mensajes.EnviarWhatsapp(numDst, Asu, mns, numRtn, Patharch)
